@@ -53,7 +53,7 @@ Partial Public Class Form1
 
         '讀取"目前輸出值"，亦即剛剛設定的值，需要透過 K8 才讀得回來，K8系列才有 feedback function
         '以 Slot=-1, channel=0 讀取"目前輸出值"，注意：得到的值是 engineer unit
-        Rd_AO = DCON.IO_Function.Read_AO(4, 5, -1, 0, 4, 0, 100)
+        Call DCON.IO_Function.Read_AO(4, 5, -1, 0, 4, 0, 100, Rd_AO)
 
         TextRdValue.Text = Convert.ToString(Rd_AO)
 

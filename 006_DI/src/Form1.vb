@@ -9,6 +9,7 @@ Public Class Form1
     End Sub
 
     Public Shared Sub Main()
+        Call New Read_DI().Show()
         Application.Run(New Form1)
     End Sub
 
@@ -20,20 +21,20 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         '          Write_DO  ComPort , Address , Slot , TotalChannel , Value ,  Checksum , Timeout 
-        Write_DO(4, 1, -1, 8, Convert.ToUInt32(TextDOValue.Text, 16), 0, 100)
+        IO_Function.Write_DO(4, 1, -1, 8, Convert.ToUInt32(TextDOValue.Text, 16), 0, 100)
 
     End Sub
 
     Private Sub Open_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_Com.Click
 
         ' Port 4 here must match the port used by Write_DO and Close_Com.
-        DCON_PC_DOTNET.DCON.Open_Com(4, Convert.ToUInt32(9600), 8, 0, 1)
+        DCON_PC_DOTNET.DCON.UART.Open_Com(4, Convert.ToUInt32(9600), 8, 0, 1)
 
     End Sub
 
     Private Sub Close_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Com.Click
 
-        DCON_PC_DOTNET.DCON.Close_Com(4)
+        DCON_PC_DOTNET.DCON.UART.Close_Com(4)
 
     End Sub
 End Class

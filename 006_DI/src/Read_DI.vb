@@ -42,7 +42,7 @@ Public Class Read_DI
         '32 channel
         Dim DI_Value As UInt32
         'read only DI value
-        DI_Value = IO_Function.Read_DI(&H4, 3, -1, 32, 0, 100)
+        Call IO_Function.Read_DI(&H4, 3, -1, 32, 0, 100, DI_Value)
         ' Hex drops leading zeros, so the 32 channels show as up to eight hex digits.
         TextDIValue.Text = Hex(DI_Value.ToString)
     End Sub
