@@ -13,6 +13,7 @@
  *   3  timeout: no whole reply within wTimeOut ms
  *   4  the reply's checksum is wrong
  */
+#include <errno.h>
 #include <fcntl.h>
 #include <poll.h>
 #include <stdio.h>
@@ -103,6 +104,8 @@ static int write_all(int fd, const unsigned char *p, int n)
 {
     while (n > 0) {
         ssize_t k = write(fd, p, n);
+        if (k < 0 && errno == EINTR)
+            continue;
         if (k < 0)
             return -1;
         p += k;
@@ -111,14 +114,19 @@ static int write_all(int fd, const unsigned char *p, int n)
     return 0;
 }
 
-/* Reads one byte within the time left until deadline; 0 on success. */
+/* Reads one byte within the time left until deadline; 0 on success. A signal (the runtime's
+ * garbage collector sends some) does not end the wait. */
 static int read_byte(int fd, unsigned char *c, long deadline)
 {
     struct pollfd p = {fd, POLLIN, 0};
-    long left = deadline - now_ms();
-    if (left < 0 || poll(&p, 1, (int)left) <= 0)
-        return -1;
-    return read(fd, c, 1) == 1 ? 0 : -1;
+    long left;
+    int n;
+
+    do {
+        left = deadline - now_ms();
+        n = left < 0 ? 0 : poll(&p, 1, (int)left);
+    } while (n < 0 && errno == EINTR);
+    return n > 0 && read(fd, c, 1) == 1 ? 0 : -1;
 }
 
 short Send_Cmd(unsigned char cPort, unsigned char *Outbuf, unsigned int wChksum)

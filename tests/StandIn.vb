@@ -6,13 +6,14 @@ Public NotInheritable Class StandIn
     Implements IDisposable
 
     Private ReadOnly process As Process
+    Private ReadOnly link As String
 
     Public Sub New(ByVal port As Byte, ByVal ParamArray addresses() As String)
         Dim top As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(top, "stubs", "module"))
             top = IO.Path.GetDirectoryName(top.TrimEnd("/"c))
         Loop
-        Dim link As String = IO.Path.Combine(IO.Path.GetTempPath(), "dcon-com" & port & "-" & Guid.NewGuid().ToString("N"))
+        link = IO.Path.Combine(IO.Path.GetTempPath(), "dcon-com" & port & "-" & Guid.NewGuid().ToString("N"))
         Dim start As New ProcessStartInfo(IO.Path.Combine(top, "stubs", "module"), link & " " & String.Join(" ", addresses))
         start.UseShellExecute = False
         start.RedirectStandardInput = True
@@ -31,6 +32,7 @@ Public NotInheritable Class StandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         process.Kill()
         process.WaitForExit()
+        IO.File.Delete(link)
     End Sub
 
     ''' <summary>

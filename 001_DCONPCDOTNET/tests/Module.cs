@@ -11,13 +11,14 @@ namespace DCON_PC_DOTNET.Tests
     public sealed class Module : IDisposable
     {
         readonly Process process;
+        readonly string link;
 
         public Module(byte port, bool checksum, params string[] addresses)
         {
             string top = AppDomain.CurrentDomain.BaseDirectory;
             while (!File.Exists(Path.Combine(top, "stubs", "module")))
                 top = Path.GetDirectoryName(top.TrimEnd('/'));
-            string link = Path.Combine(Path.GetTempPath(), "dcon-com" + port + "-" + Guid.NewGuid().ToString("N"));
+            link = Path.Combine(Path.GetTempPath(), "dcon-com" + port + "-" + Guid.NewGuid().ToString("N"));
             var start = new ProcessStartInfo(Path.Combine(top, "stubs", "module"), (checksum ? "-c " : "") + link + " " + string.Join(" ", addresses))
             {
                 UseShellExecute = false,
@@ -40,6 +41,7 @@ namespace DCON_PC_DOTNET.Tests
         {
             process.Kill();
             process.WaitForExit();
+            File.Delete(link);
         }
     }
 }
