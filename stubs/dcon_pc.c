@@ -41,6 +41,7 @@ static short exchange(unsigned char port, short addr, short cs, short timeout, c
     unsigned int t;
     va_list ap;
     short err;
+    int skip;
 
     va_start(ap, fmt);
     vsnprintf(out, sizeof out, fmt, ap);
@@ -53,7 +54,8 @@ static short exchange(unsigned char port, short addr, short cs, short timeout, c
     snprintf(aa, sizeof aa, "%02X", addr);
     if (in[0] != lead || (lead == '!' && strncmp(in + 1, aa, 2)))
         return DCON_BAD_REPLY;
-    memmove(in, in + (lead == '!' ? 3 : 1), strlen(in));
+    skip = lead == '!' ? 3 : 1;
+    memmove(in, in + skip, strlen(in + skip) + 1);
     return 0;
 }
 
