@@ -68,12 +68,29 @@ static int channel(const char *r, unsigned int max, const char **rest)
     return (int)n;
 }
 
-static short hex(float v)
+/* AI value v as a reply gives it: +dd.ddd, or in hex the 16-bit two's complement of +-10. */
+static int ai_text(char *out, float v, int in_hex)
 {
-    return (short)lrintf(v * 32767 / 10);
+    if (in_hex)
+        return sprintf(out, "%04X", (unsigned short)(short)lrintf(v * 32767 / 10));
+    return sprintf(out, "%+07.3f", v);
 }
 
-/* The reply, after the address, to command c with rest r; "" for none. */
+static void set_do(struct module *m, unsigned int w)
+{
+    edges(m->dout, w, &m->do_low, &m->do_high);
+    m->dout = w;
+}
+
+static unsigned int byte_sum(const char *s, size_t n)
+{
+    unsigned int sum = 0;
+    while (n--)
+        sum += (unsigned char)*s++;
+    return sum & 0xFF;
+}
+
+/* The module's reply to command c, whose text after the address is r. */
 static void answer(struct module *m, char c, const char *r, char *out)
 {
     const char *rest = "";
@@ -84,15 +101,12 @@ static void answer(struct module *m, char c, const char *r, char *out)
     if (c == '#' && (!*r || !strcmp(r, "H"))) {
         out += sprintf(out, ">");
         for (i = 0; i < 8; i++)
-            out += *r ? sprintf(out, "%04X", (unsigned short)hex(m->ai[i])) : sprintf(out, "%+07.3f", m->ai[i]);
+            out += ai_text(out, m->ai[i], *r);
         return;
     }
     if (c == '#' && (n = channel(r, 8, &rest)) >= 0) {
         if (!*rest || !strcmp(rest, "H")) {
-            if (*rest)
-                sprintf(out, ">%04X", (unsigned short)hex(m->ai[n]));
-            else
-                sprintf(out, ">%+07.3f", m->ai[n]);
+            ai_text(out + sprintf(out, ">"), m->ai[n], *rest);
             return;
         }
         if ((*rest == '+' || *rest == '-') && sscanf(rest, "%f%n", &f, &used) == 1 && !rest[used]) {
@@ -106,16 +120,13 @@ static void answer(struct module *m, char c, const char *r, char *out)
         return;
     }
     if (c == '@' && strlen(r) == 8 && sscanf(r, "%8x%n", &w, &used) == 1 && used == 8) {
-        edges(m->dout, w, &m->do_low, &m->do_high);
-        m->dout = w;
+        set_do(m, w);
         strcpy(out, ">");
         return;
     }
     if (c == '$' && *r && (n = channel(r + 1, r[0] == '6' ? 8 : 32, &rest)) >= 0) {
         if (r[0] == '1' && (rest[0] == '0' || rest[0] == '1') && !rest[1]) {
-            w = rest[0] == '1' ? m->dout | 1u << n : m->dout & ~(1u << n);
-            edges(m->dout, w, &m->do_low, &m->do_high);
-            m->dout = w;
+            set_do(m, rest[0] == '1' ? m->dout | 1u << n : m->dout & ~(1u << n));
             sprintf(out, "!%02X", m->addr);
             return;
         }
@@ -147,16 +158,12 @@ static void answer(struct module *m, char c, const char *r, char *out)
 static void command(char *line)
 {
     char reply[256];
-    unsigned int addr, sum = 0, given;
-    size_t n = strlen(line), i;
+    unsigned int addr, given;
+    size_t n = strlen(line);
     struct module *m;
 
     if (checksum) {
-        if (n < 3 || sscanf(line + n - 2, "%2x", &given) != 1)
-            return;
-        for (i = 0; i < n - 2; i++)
-            sum += (unsigned char)line[i];
-        if ((sum & 0xFF) != given)
+        if (n < 3 || sscanf(line + n - 2, "%2x", &given) != 1 || byte_sum(line, n - 2) != given)
             return;
         line[n -= 2] = 0;
     }
@@ -164,11 +171,8 @@ static void command(char *line)
         return;
     answer(m, line[0], line + 3, reply);
     n = strlen(reply);
-    if (checksum) {
-        for (i = 0, sum = 0; i < n; i++)
-            sum += (unsigned char)reply[i];
-        n += sprintf(reply + n, "%02X", sum & 0xFF);
-    }
+    if (checksum)
+        n += sprintf(reply + n, "%02X", byte_sum(reply, n));
     reply[n++] = '\r';
     if (write(port, reply, n) < 0)
         perror("module: write");
