@@ -12,6 +12,11 @@ Public Class ProgramsTests
                 StandIn.Click(form, "Button1")
                 Assert.Equal(0, DCON.IO_Function.Read_AO(4, 5, -1, 0, 4, 0, 100, value))
                 Assert.Equal(3.25F, value)
+                ' Empty text is reported and writes nothing.
+                StandIn.Find(Of TextBox)(form, "TextWrValue").Text = ""
+                Assert.True(StandIn.ClickClosingMessageBox(form, "Button1"))
+                Assert.Equal(0, DCON.IO_Function.Read_AO(4, 5, -1, 0, 4, 0, 100, value))
+                Assert.Equal(3.25F, value)
             End Sub)
     End Sub
 
@@ -69,6 +74,11 @@ Public Class ProgramsTests
                 Dim value As UInteger
                 StandIn.Find(Of TextBox)(form, "TextDOValue").Text = "A5"
                 StandIn.Click(form, "Button3")
+                Assert.Equal(0, DCON.IO_Function.Read_DO(4, 1, -1, 8, 0, 100, value))
+                Assert.Equal(&HA5UI, value)
+                ' Empty text is reported and writes nothing.
+                StandIn.Find(Of TextBox)(form, "TextDOValue").Text = ""
+                Assert.True(StandIn.ClickClosingMessageBox(form, "Button3"))
                 Assert.Equal(0, DCON.IO_Function.Read_DO(4, 1, -1, 8, 0, 100, value))
                 Assert.Equal(&HA5UI, value)
             End Sub)

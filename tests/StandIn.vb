@@ -57,4 +57,25 @@ Public NotInheritable Class StandIn
     Public Shared Sub Click(ByVal form As Form, ByVal name As String)
         Find(Of Button)(form, name).PerformClick()
     End Sub
+
+    ''' <summary>Clicks the button and closes the message box it opens; False if it opens none.</summary>
+    Public Shared Function ClickClosingMessageBox(ByVal form As Form, ByVal name As String) As Boolean
+        Dim shown As Boolean = False
+        Using timer As New Timer()
+            timer.Interval = 100
+            AddHandler timer.Tick,
+                Sub()
+                    For Each open As Form In Application.OpenForms
+                        If open IsNot form Then
+                            shown = True
+                            open.Close()
+                            Exit For
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            Click(form, name)
+        End Using
+        Return shown
+    End Function
 End Class

@@ -33,13 +33,20 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Convert.ToSingle throws on empty or non-numeric text and reads the decimal separator by the
-    ''' PC's current culture.
+    ''' The value is read with the decimal separator of the PC's current culture; empty or
+    ''' non-numeric text is reported and nothing is written.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
+        Dim Wr_AO As Single
+
+        If Not Single.TryParse(TextWrValue.Text, Wr_AO) Then
+            MessageBox.Show("Invalid value  " + TextWrValue.Text)
+            Exit Sub
+        End If
+
         '寫入 AO value 
-        Call DCON.IO_Function.Write_AO(4, 5, -1, 0, 4, Convert.ToSingle(TextWrValue.Text), 0, 100)
+        Call DCON.IO_Function.Write_AO(4, 5, -1, 0, 4, Wr_AO, 0, 100)
 
     End Sub
 

@@ -15,13 +15,22 @@ Public Class Form1
 
 
     ''' <summary>
-    ''' Text is parsed as hexadecimal, so "FF" writes 255; non-hex text throws before anything is
-    ''' sent.
+    ''' Text is parsed as hexadecimal, so "FF" writes 255; empty or non-hex text is reported and
+    ''' nothing is sent.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
+        Dim DO_Value As UInt32
+
+        Try
+            DO_Value = Convert.ToUInt32(TextDOValue.Text, 16)
+        Catch ex As Exception
+            MessageBox.Show("Invalid hex value  " + TextDOValue.Text)
+            Exit Sub
+        End Try
+
         '          Write_DO  ComPort , Address , Slot , TotalChannel , Value ,  Checksum , Timeout 
-        IO_Function.Write_DO(4, 1, -1, 8, Convert.ToUInt32(TextDOValue.Text, 16), 0, 100)
+        IO_Function.Write_DO(4, 1, -1, 8, DO_Value, 0, 100)
 
     End Sub
 
