@@ -43,12 +43,16 @@ Public Class ProgramsTests
     End Sub
 
     <Fact>
-    Public Sub DICounter_Read_DI_Counter_shows_the_count_of_channel_0()
+    Public Sub DICounter_Read_DI_Counter_shows_the_count_of_the_channel_typed()
         StandIn.Run(Of DI_Counter.Form1)(4, "05",
             Sub(form, m)
                 m.Set("pulse 05 0 12")
+                m.Set("pulse 05 3 7")
                 StandIn.Click(form, "Read_DI_Counter")
                 Assert.Equal("12", StandIn.Find(Of TextBox)(form, "TxtCV").Text)
+                StandIn.Find(Of TextBox)(form, "TxtCN").Text = "3"
+                StandIn.Click(form, "Read_DI_Counter")
+                Assert.Equal("7", StandIn.Find(Of TextBox)(form, "TxtCV").Text)
             End Sub)
     End Sub
 

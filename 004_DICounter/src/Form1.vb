@@ -13,7 +13,12 @@ Public Class Form1
     Private Sub Read_DI_Counter_Click(sender As Object, e As EventArgs) Handles Read_DI_Counter.Click
         Dim value As UInt32
         Dim err As Integer
-        err = DCON.IO_Function.Read_DI_Counter(4, 5, -1, 0, 16, 0, 100, value)
+        Dim channel As Int16
+        If Not Int16.TryParse(TxtCN.Text, channel) Then
+            MessageBox.Show("Invalid channel number  " + TxtCN.Text)
+            Exit Sub
+        End If
+        err = DCON.IO_Function.Read_DI_Counter(4, 5, -1, channel, 16, 0, 100, value)
         If (err <> 0) Then
             MessageBox.Show("Error Code  " + err.ToString)
         Else
@@ -24,17 +29,26 @@ Public Class Form1
     Private Sub Clear_DI_Counter_Click(sender As Object, e As EventArgs) Handles Clear_DI_Counter.Click
         Dim value As Int32
         Dim err As Integer
+        Dim channel As Int16
+        If Not Int16.TryParse(TxtCN.Text, channel) Then
+            MessageBox.Show("Invalid channel number  " + TxtCN.Text)
+            Exit Sub
+        End If
         ' Keep these arguments identical to the read call so the same counter is cleared.
-        err = DCON.IO_Function.Clear_DI_Counter(4, 5, -1, 0, 16, 0, 100)
+        err = DCON.IO_Function.Clear_DI_Counter(4, 5, -1, channel, 16, 0, 100)
         If (err <> 0) Then
             MessageBox.Show("Error Code  " + err.ToString)
         Else
             ' Reading back after a successful clear shows the count the module now holds, which
-            ' confirms the reset.
-            DCON.IO_Function.Read_DI_Counter(4, 5, -1, 0, 16, 0, 100, value)
-            TxtCV.Text = value.ToString
+            ' confirms the reset; a failed read-back shows its error code instead.
+            err = DCON.IO_Function.Read_DI_Counter(4, 5, -1, channel, 16, 0, 100, value)
+            If (err <> 0) Then
+                MessageBox.Show("Error Code  " + err.ToString)
+            Else
+                TxtCV.Text = value.ToString
 
-            MessageBox.Show("Clear success !!")
+                MessageBox.Show("Clear success !!")
+            End If
         End If
     End Sub
 End Class
