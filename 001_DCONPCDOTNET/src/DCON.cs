@@ -213,7 +213,7 @@ namespace DCON_PC_DOTNET
                 Int16 iwError;
                 // if iDI_TotalCh = 10 then Read_DI_Bit maximum index channel is 9
                 // if iDO_TotalCh = 0 then  * cDO_BitValue[] must initialize to 0 for DIO_Function.DLL
-                iwError = I7K87K.DCON_Read_DIO(cComport, iAddress, iSlot, iDI_TotalCh, (Int16)0, iCheckSum, iTimeout, out lDI_Value, out lDO_Value, cDI_BitValue, cDO_BitValue);
+                iwError = I7K87K.DCON_Read_DIO(cComport, iAddress, iSlot, iDI_TotalCh, 0, iCheckSum, iTimeout, out lDI_Value, out lDO_Value, cDI_BitValue, cDO_BitValue);
                 return iwError;
             }
 
@@ -258,7 +258,7 @@ namespace DCON_PC_DOTNET
                 Int16 iwError;
                 // if iDI_TotalCh = 10 then Read_DO_Bit maximum index channel is 9
                 // if iDI_TotalCh = 0 then  * cDI_BitValue[] must initialize to 0 for DIO_Function.DLL
-                iwError = I7K87K.DCON_Read_DIO(cComport, iAddress, iSlot, (Int16)0, iDO_TotalCh, iCheckSum, iTimeout, out lDI_Value, out lDO_Value, cDI_BitValue, cDO_BitValue);
+                iwError = I7K87K.DCON_Read_DIO(cComport, iAddress, iSlot, 0, iDO_TotalCh, iCheckSum, iTimeout, out lDI_Value, out lDO_Value, cDI_BitValue, cDO_BitValue);
                 return iwError;
             }
 
