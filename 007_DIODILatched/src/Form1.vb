@@ -37,20 +37,20 @@ Public Class Form1
         'DI total channels = 4
         'channel = 0 
         'mStimeout = 100 ms
-        Dim lOut As UInteger
-        Dim uiChecksum As UInteger
+        Dim lDI_LatchedValue As UInteger
+        Dim lDO_LatchedValue As UInteger
 
         Dim nRet As Integer
 
         ' Port, address, slot and timeout must match the values shown on the panel labels.
-        nRet = DCON.IO_Function.Read_DIO_Latch(7, 1, -1, 4, 8, True, 0, 100, lOut, uiChecksum)
+        nRet = DCON.IO_Function.Read_DIO_Latch(7, 1, -1, 4, 8, True, 0, 100, lDI_LatchedValue, lDO_LatchedValue)
         ' Zero means success; on any other code the text box keeps its previous value.
         If nRet <> 0 Then
             MessageBox.Show("Error " + CStr(nRet))
         Else
             ' Hex turns the string back into a number before formatting, so a latch value of 10
             ' shows as "A".
-            TxtDILatched.Text = Hex(lOut.ToString)
+            TxtDILatched.Text = Hex(lDI_LatchedValue.ToString)
         End If
 
     End Sub
