@@ -21,7 +21,7 @@ Partial Public Class Form1
     Private Sub Open_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_Com.Click
         'Com_port:com4, baudrate:115200, databits:8, parity:none, stopbit=1 
 
-        Call DCON.UART.Open_Com(4, Convert.ToUInt32(115200), 8, 0, 1)
+        Call DCON.UART.Open_Com(4, 115200, 8, 0, 1)
 
     End Sub
 

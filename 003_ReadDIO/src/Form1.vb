@@ -4,7 +4,7 @@ Public Class Form1
 
     Private Sub Open_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_Com.Click
         ' Port 7 must match the Close_Com and Read_DIO calls.
-        DCON.UART.Open_Com(7, Convert.ToUInt32(9600), 8, 0, 1)
+        DCON.UART.Open_Com(7, 9600, 8, 0, 1)
     End Sub
 
     Private Sub Close_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Com.Click

@@ -2,7 +2,7 @@ Imports DCON_PC_DOTNET
 
 Public Class Form1
     Private Sub Open_Com_Click(sender As Object, e As EventArgs) Handles Open_Com.Click
-        DCON.UART.Open_Com(4, Convert.ToUInt32(115200), 8, 0, 1)
+        DCON.UART.Open_Com(4, 115200, 8, 0, 1)
     End Sub
 
     Private Sub Close_Com_Click(sender As Object, e As EventArgs) Handles Close_Com.Click

@@ -37,7 +37,7 @@ Public Class Form1
     Private Sub Open_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_Com.Click
 
         ' Port 4 here must match the port used by Write_DO and Close_Com.
-        DCON_PC_DOTNET.DCON.UART.Open_Com(4, Convert.ToUInt32(9600), 8, 0, 1)
+        DCON_PC_DOTNET.DCON.UART.Open_Com(4, 9600, 8, 0, 1)
 
     End Sub
 

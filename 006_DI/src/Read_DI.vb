@@ -25,7 +25,7 @@ Public Class Read_DI
         ' Data Bit: 8
         ' parity: No Parity(0)
         ' Stop Bit: 1 Bit(0)
-        UART.Open_Com(&H4, Convert.ToUInt32(115200), 8, 0, 1)
+        UART.Open_Com(&H4, 115200, 8, 0, 1)
     End Sub
 
     Private Sub Close_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Com.Click

@@ -7,7 +7,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Open_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_Com.Click
         'Open commport 7, baudrate= 9600, data bit = 8, parity bit = 0, stop bt = 1
-        DCON.UART.Open_Com(7, Convert.ToUInt32(9600), 8, 0, 1)
+        DCON.UART.Open_Com(7, 9600, 8, 0, 1)
     End Sub
 
     Private Sub Close_Com_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Com.Click
