@@ -22,8 +22,8 @@ Public Class Form1
             MessageBox.Show("Error " + Read_Status.ToString())
         Else
             ' Example: a DI value of 10 shows as "A".
-            txtDIValue.Text = Hex(Data_Buffer_DI.ToString())
-            txtDOValue.Text = Hex(Data_Buffer_DO.ToString())
+            txtDIValue.Text = Hex(Data_Buffer_DI)
+            txtDOValue.Text = Hex(Data_Buffer_DO)
         End If
     End Sub
 End Class

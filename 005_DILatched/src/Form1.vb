@@ -28,7 +28,7 @@ Public Class Form1
         Else
             ' Value is shown as uppercase hex with no leading zeros, so a latch value of 255 reads
             ' "FF".
-            TxtValue.Text = Hex(Value.ToString())
+            TxtValue.Text = Hex(Value)
 
         End If
         

@@ -44,7 +44,7 @@ Public Class Read_DI
         'read only DI value
         Call IO_Function.Read_DI(&H4, 3, -1, 32, 0, 100, DI_Value)
         ' Hex drops leading zeros, so the 32 channels show as up to eight hex digits.
-        TextDIValue.Text = Hex(DI_Value.ToString)
+        TextDIValue.Text = Hex(DI_Value)
     End Sub
 #End Region
 

@@ -48,9 +48,8 @@ Public Class Form1
         If nRet <> 0 Then
             MessageBox.Show("Error " + CStr(nRet))
         Else
-            ' Hex turns the string back into a number before formatting, so a latch value of 10
-            ' shows as "A".
-            TxtDILatched.Text = Hex(lDI_LatchedValue.ToString)
+            ' Example: a latch value of 10 shows as "A".
+            TxtDILatched.Text = Hex(lDI_LatchedValue)
         End If
 
     End Sub
